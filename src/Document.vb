@@ -1,0 +1,6 @@
+Partial Class Document
+    Partial Public Class InitgPtyDataTable
+
+    End Class
+
+End Class
