@@ -4,11 +4,13 @@ Imports System.Reflection
 ''' Test helper: answers the message boxes, file dialogs and modal forms that the program's code
 ''' opens, from a timer that runs inside their modal loops. Message boxes are answered from the
 ''' queue of Antworte (else No where there is a No button, else OK) and logged in Meldungen as
-''' "caption: text"; a form that no handler takes is closed after five seconds.
+''' "caption: text"; a modal form that no handler takes is closed after five seconds.
 ''' </summary>
 Public Module Dialoge
 
     Public ReadOnly Meldungen As New List(Of String)
+    ''' <summary>The first exception that a handler's action threw, for the runner to report.</summary>
+    Public Fehler As Exception
     Private ReadOnly antworten As New Queue(Of DialogResult)
     Private ReadOnly dateien As New Queue(Of String)
     Private ReadOnly handler As New List(Of Func(Of Form, Boolean))
@@ -22,6 +24,7 @@ Public Module Dialoge
 
     Public Sub Neu()
         Meldungen.Clear() : antworten.Clear() : dateien.Clear() : handler.Clear()
+        Fehler = Nothing
     End Sub
 
     ''' <summary>Closes every form the test left open.</summary>
@@ -45,11 +48,21 @@ Public Module Dialoge
         dateien.Enqueue(pfad)
     End Sub
 
-    ''' <summary>The next visible form of type T is handed to the action, inside its modal loop.</summary>
+    ''' <summary>
+    ''' The next visible form of type T is handed to the action, posted into its modal loop so that
+    ''' the message boxes that the action opens are answered in turn.
+    ''' </summary>
     Public Sub Bei(Of T As Form)(ByVal aktion As Action(Of T))
         handler.Add(Function(f As Form)
                         If Not TypeOf f Is T Then Return False
-                        aktion(DirectCast(f, T))
+                        f.BeginInvoke(New MethodInvoker(Sub()
+                                                            Try
+                                                                aktion(DirectCast(f, T))
+                                                            Catch ex As Exception
+                                                                If Fehler Is Nothing Then Fehler = ex
+                                                                f.Close()
+                                                            End Try
+                                                        End Sub))
                         Return True
                     End Function)
     End Sub
@@ -114,12 +127,11 @@ Public Module Dialoge
                 Next
             Else
                 For Each h In handler.ToList()
-                    erledigt.Add(f)
                     If h(f) Then
+                        erledigt.Add(f)
                         handler.Remove(h)
                         Exit Sub
                     End If
-                    erledigt.Remove(f)
                 Next
                 If f.Modal Then
                     If Not gesehen.ContainsKey(f) Then gesehen(f) = Now

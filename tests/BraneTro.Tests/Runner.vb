@@ -9,6 +9,7 @@ Public Module Runner
 
     <STAThread()>
     Public Function Main(ByVal args() As String) As Integer
+        Console.OutputEncoding = New Text.UTF8Encoding(False)
         Application.EnableVisualStyles()
         Dialoge.Starte()
         If args.Length = 2 AndAlso args(0) = "--child" Then
@@ -24,6 +25,7 @@ Public Module Runner
                 Try
                     Dialoge.Neu()
                     m.Invoke(Nothing, Nothing)
+                    If Dialoge.Fehler IsNot Nothing Then Throw Dialoge.Fehler
                     passed += 1
                     Console.WriteLine("PASS " & name)
                 Catch ex As Exception
