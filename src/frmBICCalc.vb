@@ -97,7 +97,7 @@ Public Class frmBICCalc
 
     Private Sub txtBLZ_ValueChanged(sender As Object, e As EventArgs) Handles txtBLZ.ValueChanged
         Debug.Print(txtBLZ.SelectedIndex)
-        If txtBLZ.SelectedIndex > 0 Then
+        If txtBLZ.SelectedIndex >= 0 Then
             txtIBAN.Text = mPos(txtBLZ.SelectedIndex)
         Else
             txtIBAN.Clear()

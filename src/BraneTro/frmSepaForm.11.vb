@@ -94,9 +94,8 @@ Partial Public Class frmSepaForm
 
                 End If
             Next
-            ' With exactly one hit the segment index is shifted down by one to match the
-            ' zero-based node index. With two or more hits the first hit's index is used
-            ' unchanged.
+            ' Segment 0 is the text before the first record, so a hit's segment index is shifted
+            ' down by one to match the zero-based node index, for one hit as for several.
             If zaehler_2 = 1 Then
                 suchZeile -= 1
             End If
@@ -109,7 +108,7 @@ Partial Public Class frmSepaForm
                 m_aTreeView.ExpandAll()
 
                 ' Several hits jump to the first one; "next" then walks aktSuchDatensatz.
-                If zaehler_2 >= 2 Then suchZeile = suchZaehler
+                If zaehler_2 >= 2 Then suchZeile = suchZaehler - 1
 
                 ' This assumes all records sit under the first child of the root node.
                 suchnode = m_aTreeView.Nodes.Item(0).Nodes(0).Nodes(suchZeile)

@@ -297,7 +297,7 @@ Namespace BraneTro
 			End If
 		End Sub
 
-		Private Sub treeView_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+		Private Sub treeView_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles m_aTreeView.MouseUp
 			If (e.Button = MouseButtons.Right) Then
 				If (Not (Me.m_aContextNode Is Nothing)) Then
 					' New works only on the root (a new batch with one payment) or on a batch (a

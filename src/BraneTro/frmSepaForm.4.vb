@@ -508,7 +508,15 @@ Partial Public Class frmSepaForm
 
         Me.Cursor = Cursors.WaitCursor
         showOpenWait()
-        Dim mSepa As SepaDocument = Subsembly.Sepa.SepaDocument.NewDocument(OpenFileDialog.FileName)
+        Dim mSepa As SepaDocument
+        Try
+            mSepa = Subsembly.Sepa.SepaDocument.NewDocument(OpenFileDialog.FileName)
+        Catch exp As Exception
+            Me.Cursor = Cursors.Default
+            groupWait.Visible = False
+            MessageBox.Show(exp.Message, "Fehler beim Laden einer XML Datei.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
 
         ' FillRecent and CheckErrors below still run when NewDocument returns Nothing.
         If mSepa IsNot Nothing Then

@@ -56,6 +56,7 @@ Partial Class frmSepaForm
         Next
         If r.Length > 0 Then
             DeleteSetting("BraneTro", "Recent", r)
+            Me.exBar.Groups("recent").Items.Clear()
             FillRecent(True, "")
         End If
     End Sub
@@ -72,7 +73,7 @@ Partial Class frmSepaForm
         ' missing group does not stop the rest.
         On Error GoTo fehler
         If auslesen Then
-            AnzahlItems = 1
+            AnzahlItems = 0
             recent(1) = GetSetting("BraneTro", "Recent", "1", "")
             recent(2) = GetSetting("BraneTro", "Recent", "2", "")
             recent(3) = GetSetting("BraneTro", "Recent", "3", "")
@@ -107,8 +108,8 @@ Partial Class frmSepaForm
                     End If
 
                     With newitem
-                        ' In this branch AnzahlItems is raised before use, so the keys run from m2
-                        ' upward; the rebuild below numbers from m1.
+                        ' AnzahlItems is raised before use, so the keys run from m1 upward, as in
+                        ' the rebuild below.
                         .Key = "m" & AnzahlItems
                         .Text = strDisplaytext
                         .Tag = recent(i)
@@ -284,7 +285,14 @@ fehler:
         _CheckFillPaymentInformationRequestedCollectionDate()
     End Sub
     Private Sub txtSequenz_ValueChanged(sender As System.Object, e As System.EventArgs) Handles txtSequenz.ValueChanged
-
+        If Not m_aPaymentInformation Is Nothing Then
+            Try
+                m_aPaymentInformation.SequenceType = txtSequenz.Text
+                colorTextbox(False, txtSequenz)
+            Catch ex As Exception
+                colorTextbox(True, txtSequenz)
+            End Try
+        End If
     End Sub
     Private Sub txtGlaeubigerID_ValueChanged(sender As System.Object, e As System.EventArgs) Handles txtGlaeubigerID.ValueChanged
         _CheckFillPaymentInformationCreditorSchemeID()

@@ -5,7 +5,7 @@
 ''' </summary>
 Public Module Child
 
-    Public Function Starte(ByVal szenario As String) As Integer
+    Public Function Lauf(ByVal szenario As String) As Integer
         Dim f As New Global.BraneTro.BraneTro.frmSepaForm
         f.Show()
         Warte(300)

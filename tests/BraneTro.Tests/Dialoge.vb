@@ -18,7 +18,7 @@ Public Module Dialoge
     Private ReadOnly gesehen As New Dictionary(Of Form, Date)
     Private WithEvents uhr As New Timer With {.Interval = 30}
 
-    Public Sub Starte()
+    Public Sub Beginne()
         uhr.Start()
     End Sub
 
@@ -97,6 +97,8 @@ Public Module Dialoge
     End Function
 
     Private Sub uhr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles uhr.Tick
+        ' Mono shows a file dialog's form again on its next ShowDialog: a hidden form is new again.
+        erledigt.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If erledigt.Contains(f) OrElse Not f.Visible Then Continue For
             Dim typ As String = f.GetType().Name

@@ -11,9 +11,9 @@ Public Module Runner
     Public Function Main(ByVal args() As String) As Integer
         Console.OutputEncoding = New Text.UTF8Encoding(False)
         Application.EnableVisualStyles()
-        Dialoge.Starte()
+        Dialoge.Beginne()
         If args.Length = 2 AndAlso args(0) = "--child" Then
-            Return Child.Starte(args(1))
+            Return Child.Lauf(args(1))
         End If
         Dim passed As Integer = 0, failed As Integer = 0
         Dim typen = GetType(Runner).Assembly.GetTypes().Where(Function(t) t.Name.EndsWith("Tests")).OrderBy(Function(t) t.Name)
