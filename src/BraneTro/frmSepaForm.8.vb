@@ -242,13 +242,12 @@ fehler:
                 ' The last payment information of an initiation cannot be deleted.
                 btnDelTX.Enabled = SepaContext.PaymentInformations.Count > 1
             Else  ' node.tag *MUSS* hier "SepaTransactionInformation" sein (bullet-proofing)
-                ' From open file do not delete all Transactions..known issue, 
-                ' this is a try to FIX the deletion of the Transactions from the last PaymentInformations
+                ' The last transaction of a batch cannot be deleted, as in the context menu.
                 Dim cntNode As TreeNode = m_aContextNode.Parent
                 Dim paymentInfos As SepaPaymentInformation
                 paymentInfos = CType(cntNode.Tag, SepaPaymentInformation)
 
-                btnDelTX.Enabled = paymentInfos.TransactionInformations.Count >= 1
+                btnDelTX.Enabled = paymentInfos.TransactionInformations.Count > 1
 
                 ' Nothing can be added under a transaction. btnNeuTX_Click depends on this,
                 ' because it casts a non-initiation node's Tag to SepaPaymentInformation.

@@ -76,6 +76,8 @@ Public Module Programm
     ''' <summary>A mouse button pressed and released over a node of the tree.</summary>
     Public Sub MausAufKnoten(ByVal f As Form, ByVal knoten As TreeNode, ByVal taste As MouseButtons)
         Dim tree As TreeView = Baum(f)
+        knoten.EnsureVisible()
+        Warte(30)
         Dim p As New Point(knoten.Bounds.X + 5, knoten.Bounds.Y + knoten.Bounds.Height \ 2)
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         Dim args As New MouseEventArgs(taste, 1, p.X, p.Y, 0)

@@ -24,6 +24,10 @@ Public Module Runner
                 If args.Length = 1 AndAlso Not name.Contains(args(0)) Then Continue For
                 Try
                     Dialoge.Neu()
+                    Try
+                        DeleteSetting("BraneTro")
+                    Catch ex As Exception
+                    End Try
                     m.Invoke(Nothing, Nothing)
                     If Dialoge.Fehler IsNot Nothing Then Throw Dialoge.Fehler
                     passed += 1
