@@ -90,5 +90,95 @@ Public Module BearbeitenTests
         menue.Close()
     End Sub
 
-End Module
+    Public Sub MehrfachloeschungNimmtAlleMarkierten()
+        Dim f = Oeffne(Daten("pain001-sample.xml"))
+        Feld(f, "chkMultiDelete").Checked = True
+        Pruefe(Baum(f).CheckBoxes, "Kästchen im Baum")
+        Dim sammler As TreeNode = Baum(f).Nodes(0).Nodes(0)
+        sammler.Nodes(0).Checked = True
+        sammler.Nodes(2).Checked = True
+        MausAufKnoten(f, sammler.Nodes(1), MouseButtons.Left)
+        Antworte(DialogResult.Yes)
+        Feld(f, "btnDelTX").PerformClick()
+        Gleich(1, sammler.Nodes.Count, "zwei gelöscht")
+        Gleich("Zahlungsempfänger :Max Mustermann", sammler.Nodes(0).Text, "der nicht markierte bleibt")
+    End Sub
 
+    Public Sub XmlAnsichtUndAufZu()
+        Dim f = Oeffne(Daten("pain008-sample.xml"))
+        Dim xmlKnopf = Feld(f, "btnXML")
+        xmlKnopf.PerformClick()
+        Dim xmlBaum As TreeView = Feld(f, "tvDummy")
+        Pruefe(xmlBaum.Visible AndAlso Not Baum(f).Parent Is Nothing, "XML-Baum sichtbar")
+        Gleich("Document", xmlBaum.Nodes(0).Text, "XML-Wurzel")
+        Gleich("Liste", xmlKnopf.Text, "Knopf")
+        xmlKnopf.PerformClick()
+        Pruefe(Not xmlBaum.Visible AndAlso Feld(f, "groupLS").Visible, "zurück zur Liste")
+        Dim auf = Feld(f, "btnExpand")
+        Baum(f).CollapseAll()
+        auf.PerformClick()
+        Pruefe(Baum(f).Nodes(0).Nodes(1).IsExpanded AndAlso auf.Text = "zu", "auf")
+        auf.PerformClick()
+        Pruefe(Not Baum(f).Nodes(0).IsExpanded AndAlso auf.Text = "auf", "zu")
+    End Sub
+
+    Public Sub SucheFindetUndSpringtWeiter()
+        Dim f = Oeffne(Daten("pain001-sample.xml"))
+        Dim suche = Feld(f, "txtSuchen")
+        suche.Text = "Mustermann"
+        suche.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(suche, {New KeyEventArgs(Keys.Enter)})
+        Gleich("Zahlungsempfänger :Max Mustermann", Baum(f).SelectedNode.Text, "Treffer mit Enter")
+        Gleich("1 Treffer", Feld(f, "lblTreffer").Text, "Trefferzahl")
+        ' "Rechnung" stands in two transactions of the first batch, "Muster" also in the second.
+        suche.Text = "Erstattung"
+        DrueckeKnopf(suche)
+        Gleich("Zahlungsempfänger :Van Dijk B.V.", Baum(f).SelectedNode.Text, "Treffer im zweiten Sammler")
+        suche.Text = "Rechnung"
+        DrueckeKnopf(suche)
+        Gleich("2 Treffer", Feld(f, "lblTreffer").Text, "Trefferzahl")
+        Gleich("Zahlungsempfänger :Bürobedarf Schäfer KG", Baum(f).SelectedNode.Text, "erster Treffer")
+        Feld(f, "btnSucheNaechstes").PerformClick()
+        Gleich("Zahlungsempfänger :Max Mustermann", Baum(f).SelectedNode.Text, "nächster Treffer")
+        suche.Text = "2024"
+        DrueckeKnopf(suche)
+        Dim n As Integer = CInt(Split(Feld(f, "lblTreffer").Text, " ")(0))
+        Pruefe(n > 3, "Treffer in beiden Sammlern")
+        For i As Integer = 1 To n - 1
+            Feld(f, "btnSucheNaechstes").PerformClick()
+        Next
+        Pruefe(Baum(f).SelectedNode.Parent Is Baum(f).Nodes(0).Nodes(1), "Nächstes suchen erreicht den zweiten Sammler")
+        suche.Text = "gibtesnicht"
+        DrueckeKnopf(suche)
+        Pruefe(Gemeldet("Suchbegriff < gibtesnicht >nicht gefunden !"), "keine Treffer")
+    End Sub
+
+    Private Function Markierte(ByVal c As Control) As List(Of Control)
+        Dim liste As New List(Of Control)
+        For Each k As Control In c.Controls
+            If TypeOf k Is Global.Infragistics.Win.Misc.UltraLabel AndAlso CStr(k.Tag) = "optional" Then liste.Add(k)
+            liste.AddRange(Markierte(k))
+        Next
+        Return liste
+    End Function
+
+    Public Sub KonfigurationBleibtNachNeustart()
+        Dim f = Oeffne(Daten("pain001-sample.xml"))
+        Feld(f, "exBar").Groups("konfiguration").Expanded = True
+        Feld(f, "chkXMLTag").Checked = True
+        Dim markiert = Markierte(Feld(f, "groupUb")).Where(Function(c) c.Parent.Visible).ToList()
+        Pruefe(markiert.Count > 0 AndAlso markiert.All(Function(c) c.Visible), "optionale Tags sichtbar")
+        Feld(f, "chkMultiDelete").Checked = True
+        Feld(f, "chkNoProxy").Checked = True
+        Feld(f, "chkNoError").Checked = True
+        Feld(f, "chkIBANOnly").Checked = True
+        Pruefe(Feld(f, "chkErsetzeBIC").Visible, "NOTPROVIDED nur mit IBAN only")
+        Feld(f, "chkErsetzeBIC").Checked = True
+        f.Close()
+        Dim g = Starte()
+        For Each name As String In {"chkXMLTag", "chkMultiDelete", "chkNoProxy", "chkNoError", "chkIBANOnly", "chkErsetzeBIC"}
+            Pruefe(Feld(g, name).Checked, name & " nach Neustart")
+        Next
+        Pruefe(Baum(g).CheckBoxes, "Mehrfachlöschung nach Neustart")
+    End Sub
+
+End Module

@@ -86,6 +86,13 @@ Public Module Programm
         Warte(50)
     End Sub
 
+    ''' <summary>A click on the first button beside an editor (EditorButtonClick).</summary>
+    Public Sub DrueckeKnopf(ByVal editor As Control)
+        Dim knopf As Control = editor.Controls.Cast(Of Control)().First(Function(c) c.Visible)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(knopf, {EventArgs.Empty})
+        Warte(50)
+    End Sub
+
     Public Function IstOrange(ByVal feldObjekt As Object) As Boolean
         Return feldObjekt.Appearance.BackColor.ToArgb() = Color.Orange.ToArgb()
     End Function
