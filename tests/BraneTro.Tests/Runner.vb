@@ -10,11 +10,11 @@ Public Module Runner
     <STAThread()>
     Public Function Main(ByVal args() As String) As Integer
         Console.OutputEncoding = New Text.UTF8Encoding(False)
-        Application.EnableVisualStyles()
-        Dialoge.Beginne()
         If args.Length = 2 AndAlso args(0) = "--child" Then
             Return Child.Lauf(args(1))
         End If
+        Application.EnableVisualStyles()
+        Dialoge.Beginne()
         Dim passed As Integer = 0, failed As Integer = 0
         Dim typen = GetType(Runner).Assembly.GetTypes().Where(Function(t) t.Name.EndsWith("Tests")).OrderBy(Function(t) t.Name)
         For Each typ As Type In typen
@@ -42,7 +42,14 @@ Public Module Runner
             Next
         Next
         Console.WriteLine(passed & " passed, " & failed & " failed")
-        Return If(failed = 0, 0, 1)
+        Console.Out.Flush()
+        ' Mono's finalizers of forms that were never shown can fail once the run is over: end at once.
+        _exit(If(failed = 0, 0, 1))
+        Return 1
     End Function
+
+    <System.Runtime.InteropServices.DllImport("libc")>
+    Private Sub _exit(ByVal status As Integer)
+    End Sub
 
 End Module
