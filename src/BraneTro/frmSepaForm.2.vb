@@ -135,6 +135,7 @@ Namespace BraneTro
 
 				aPaymentInitiationNode.Tag = aPaymentInitiation
 				Dim anInformations As SepaPaymentInformations = aPaymentInitiation.PaymentInformations
+				anzahlTX = 0
 				If (Not (anInformations Is Nothing)) Then
 					Dim i As Integer, c As Integer = anInformations.Count
 					For i = 0 To c - 1
@@ -186,9 +187,9 @@ Namespace BraneTro
 			If (Not (anInformations Is Nothing)) Then
 				Dim iCount As Integer = anInformations.Count
 				Dim i As Integer = 0
-				' Overwritten for every batch, so after a refresh it holds the payment count of
-				' the last batch added. For example, batches with 3 and 5 payments leave 5.
-				anzahlTX = iCount
+				' Summed over the batches, so after a refresh it holds the payment count of the
+				' whole file, which the XML view's progress bar counts up to.
+				anzahlTX += iCount
 				While (Not (i = iCount))
 					Dim aTransactionInformation As SepaTransactionInformation = anInformations(i)
 					Debug.Assert(Not (aTransactionInformation Is Nothing))

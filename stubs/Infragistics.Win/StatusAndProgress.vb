@@ -138,6 +138,7 @@ Public Class UltraProgressBar
             Return m_value
         End Get
         Set(value As Integer)
+            If value < Minimum OrElse value > Maximum Then Throw New ArgumentOutOfRangeException("Value", value, "Value must lie between Minimum and Maximum.")
             m_value = value
             Invalidate()
         End Set

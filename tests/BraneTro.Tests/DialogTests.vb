@@ -25,11 +25,19 @@ Public Module DialogTests
         Pruefe(Gemeldet("Soll die existierende IBAN Nummer überschrieben werden ?"), "Frage vor dem Überschreiben")
         Gleich("DE89370400440532013000", Feld(f, "txtPflichtigerIbanU").Text, "übernommen")
         Bei(Of Global.BraneTro.frmIbanCalc)(Sub(d)
-                                                Feld(d, "txtBLZ").Text = "10010010"
+                                                Feld(d, "txtCountryCode").Text = "AT - Österreich"
+                                                Feld(d, "txtBLZ").Text = "19043002"
                                                 Feld(d, "btnCancel").PerformClick()
                                             End Sub)
         DrueckeKnopf(Feld(f, "txtPflichtigerIbanU"))
         Gleich("DE89370400440532013000", Feld(f, "txtPflichtigerIbanU").Text, "Abbruch ändert nichts")
+        Dim land As String = ""
+        Bei(Of Global.BraneTro.frmIbanCalc)(Sub(d)
+                                                land = Feld(d, "txtCountryCode").Text
+                                                d.Close()
+                                            End Sub)
+        KlickeItem(f, "Tools", "ibanbic")
+        Gleich("AT - Österreich", land, "letztes Land aus den Einstellungen")
     End Sub
 
     Public Sub BanklisteGibtBicUndStatus()
