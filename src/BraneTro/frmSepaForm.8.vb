@@ -399,6 +399,7 @@ fehler:
             ' from TX node --> SepaContext gives you .PaymentInformations, and .Initiation (type PaymentInitiation)
             Dim SepaContextInit2 As SepaPaymentInitiation = CType(m_aContextNode.Parent.Tag, SepaPaymentInitiation)
             SepaContextInit2.PaymentInformations.Remove(CType(m_aContextNode.Tag, SepaPaymentInformation))
+            m_aContextNode.Remove()
         Else
             cntNode = m_aContextNode.Parent
             SepaContextInit = CType(cntNode.Tag, SepaPaymentInformation)

@@ -78,6 +78,9 @@ Public Module BearbeitenTests
         Antworte(DialogResult.Yes)
         Feld(f, "btnDelTX").PerformClick()
         Gleich(2, wurzel.Nodes(1).Nodes.Count, "Löschen")
+        MausAufKnoten(f, wurzel.Nodes(2), MouseButtons.Left)
+        Feld(f, "btnDelTX").PerformClick()
+        Gleich(2, wurzel.Nodes.Count, "Löschen eines Sammlers")
         ' The right-click menu of the tree: New under a batch, Delete of a transaction.
         Dim menue As ContextMenuStrip = f.GetType().GetField("m_aContextMenu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
         MausAufKnoten(f, wurzel.Nodes(0), MouseButtons.Right)
