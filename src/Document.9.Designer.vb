@@ -70,8 +70,8 @@ Partial Public Class Document
             attribute1.FixedValue = ds.Namespace
             type.Attributes.Add(attribute1)
             Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
-            attribute2.Name = ""
-            attribute2.FixedValue = ""
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "CdtrAcctDataTable"
             type.Attributes.Add(attribute2)
             type.Particle = sequence
             Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable

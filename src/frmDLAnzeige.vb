@@ -42,7 +42,10 @@ Public Class frmDLAnzeige
     End Sub
 
     Private Sub download_DownloadFileCompleted(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs) Handles myDownload.DownloadFileCompleted
-        If IO.File.Exists(Application.StartupPath & "\" & newName) = True Then
+        ' Abbrechen has closed the form already; the file in the program folder stays as it was.
+        If e.Cancelled Then Exit Sub
+        ' A failed transfer leaves the file in the program folder as it was.
+        If e.Error Is Nothing AndAlso IO.File.Exists(Application.StartupPath & "\" & newName) = True Then
             If FileLen(Application.StartupPath & "\" & newName) = 0 Then
                 MessageBox.Show("Datei im Moment nicht auf dem Server verfügbar !", "Datei Download", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 IO.File.Delete(Application.StartupPath & "\" & newName)
@@ -60,7 +63,7 @@ Public Class frmDLAnzeige
 
         End If
 
-        If IO.File.Exists(Application.StartupPath & "\" & mDateiname) = True Then
+        If e.Error Is Nothing AndAlso IO.File.Exists(Application.StartupPath & "\" & mDateiname) = True Then
             MessageBox.Show("Datei erfolgreich geladen !", "Datei Download", MessageBoxButtons.OK, MessageBoxIcon.Information)
             mSuccess = True
         Else
@@ -84,11 +87,14 @@ Public Class frmDLAnzeige
     End Sub
 
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
+        If myDownload IsNot Nothing Then myDownload.CancelAsync()
         Me.Close()
     End Sub
 
     Private Sub btnGO_Click(sender As System.Object, e As System.EventArgs) Handles btnGO.Click
         Me.Cursor = Cursors.WaitCursor
+        ' One download at a time: the button stays off until the form closes.
+        btnGO.Enabled = False
         Try
             progBar.Minimum = 0
             progBar.Maximum = 100
@@ -97,7 +103,7 @@ Public Class frmDLAnzeige
             Dim Pfad As String = Application.StartupPath & "\_" & mDateiname
             newName = "\_" & mDateiname
             Dim DateiUrl As String
-            DateiUrl = "http://www.download-server.example/downloads/sepa/" & mDateiname
+            DateiUrl = "https://www.download-server.example/downloads/sepa/" & mDateiname
             Dim aUrl As New Uri(DateiUrl)
             myDownload.DownloadFileAsync(aUrl, Pfad)
         Catch ex As Exception

@@ -160,10 +160,10 @@ Public Class frmIbanCalc
       Dim iban = New sepa.SepaIBAN(country, blz, kto)
       mIBAN = iban.IBAN
       txtIBAN.Text = mIBAN
+      Dim iban2 As sepa.SepaIBAN = New sepa.SepaIBAN(mIBAN)
     Catch ex As Exception
       txtIBAN.Text = "Ungültige Eingaben"
     End Try
-    Dim iban2 As sepa.SepaIBAN = New sepa.SepaIBAN(mIBAN)
     ' Checks the shown text, so the error message leaves the button disabled.
     btnGetIban.Enabled = sepa.SepaIBAN.IsValid(txtIBAN.Text)
   End Sub
@@ -198,7 +198,7 @@ Public Class frmIbanCalc
       txtBIC.Clear()
       mBIC = ""
     End If
-    btnGetIban.Enabled = txtIBAN.Text.Length > 0
+    btnGetIban.Enabled = sepa.SepaIBAN.IsValid(txtIBAN.Text)
 
   End Sub
 End Class

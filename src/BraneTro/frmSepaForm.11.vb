@@ -86,10 +86,10 @@ Partial Public Class frmSepaForm
                     suchZeile = i
 
 
-                    ' Each hit's segment index is stored so that the next-hit button can step
-                    ' through all of them.
+                    ' Each hit's record index (segment index less one) is stored so that the
+                    ' next-hit button can step through all of them.
                     ReDim Preserve aktSuchDatensatz(zaehler_2)
-                    aktSuchDatensatz(zaehler_2) = suchZeile
+                    aktSuchDatensatz(zaehler_2) = suchZeile - 1
                     zaehler_2 += 1
 
                 End If
@@ -110,12 +110,10 @@ Partial Public Class frmSepaForm
                 ' Several hits jump to the first one; "next" then walks aktSuchDatensatz.
                 If zaehler_2 >= 2 Then suchZeile = suchZaehler - 1
 
-                ' This assumes all records sit under the first child of the root node.
-                suchnode = m_aTreeView.Nodes.Item(0).Nodes(0).Nodes(suchZeile)
-
-                m_aTreeView.SelectedNode = suchnode
-                m_aTreeView.Focus()
-                aktuelleSuchPosition = 0
+                ' The first hit is selected by the next-hit step, which finds its payment
+                ' among all payments of the root node.
+                aktuelleSuchPosition = -1
+                btnSucheNaechstes_Click(Nothing, Nothing)
             Else
                 MessageBox.Show("Suchbegriff < " & Suchwert & " >nicht gefunden !", "Suche", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If

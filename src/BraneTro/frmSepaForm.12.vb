@@ -23,12 +23,13 @@ Partial Public Class frmSepaForm
         Dim Zeitangaben As Erstellungsdatum.Angaben
         ' The time comes from a 19-character text split at fixed positions: date in the first 10
         ' characters, a separator, then an 8-character time.
-        Dim cvDate As DateTime = txtCreationDate.Text
+        Dim cvDate As DateTime
 
         Dim frmCreateDate As frmCreateDate
         Dim strCreateDate As String
 
         Try
+            cvDate = txtCreationDate.Text
             If txtCreationDate.Text.Length = 19 Then
                 ' Assigning text to a Date field converts it by the current culture; a text that
                 ' fails to convert lands in the Catch and falls back to now.
@@ -59,13 +60,14 @@ Partial Public Class frmSepaForm
         ' UTC offset.
         Dim iso8601 As String = time.ToString("yyyy-MM-ddTHH:mm:ss.fff")
         Dim span As TimeSpan = TimeZone.CurrentTimeZone.GetUtcOffset(time)
-        ' Only a positive offset needs an explicit plus; a negative one gets its minus from the
-        ' number format, e.g. UTC-5 gives "-05:00". A zero offset gives "00:00".
-        If span > TimeSpan.Zero Then
+        ' The offset always carries its sign, e.g. UTC gives "+00:00" and UTC-3:30 gives "-03:30".
+        If span >= TimeSpan.Zero Then
 
             iso8601 += "+"
+        Else
+            iso8601 += "-"
         End If
-        iso8601 += String.Format("{0:00}:{1:00}", span.Hours, span.Minutes)
+        iso8601 += String.Format("{0:00}:{1:00}", Math.Abs(span.Hours), Math.Abs(span.Minutes))
         Return iso8601
     End Function
 

@@ -131,6 +131,8 @@ Namespace BraneTro
 						dummyXML = Nothing
 						Return
 
+					Case Else
+						Return
 				End Select
 
 				aPaymentInitiationNode.Tag = aPaymentInitiation

@@ -19,7 +19,10 @@ Partial Public Class frmSepaForm
 			For Each ocontrol As Control In oContainer.Controls
 				' Group boxes are walked on their own and are not checked as editors.
 				If TypeOf (ocontrol) Is Infragistics.Win.Misc.UltraGroupBox Then
-					eingabeFehler(ocontrol)
+					If eingabeFehler(ocontrol) Then
+						bRetVal = True
+						Exit For
+					End If
 					Continue For
 				End If
 				' An exception on one control is swallowed, and the loop goes on with the next

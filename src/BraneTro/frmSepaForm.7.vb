@@ -384,6 +384,8 @@ Partial Public Class frmSepaForm
                 colorTextbox(False, txtEndToEndU)
                 Return True
             Catch ex As Exception
+                colorTextbox(True, txtEndToEndU)
+                Return False
             End Try
 
             Return True
@@ -397,6 +399,8 @@ Partial Public Class frmSepaForm
                 colorTextbox(False, txtEndToEnd)
                 Return True
             Catch ex As Exception
+                colorTextbox(True, txtEndToEnd)
+                Return False
             End Try
             Return True
         End If

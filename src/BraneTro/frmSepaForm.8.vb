@@ -218,7 +218,7 @@ fehler:
 
     ''' <summary>
     ''' Any button selects the node under the cursor, so a right-click also changes the selection. A
-    ''' click on empty space leaves m_aContextNode at Nothing and MouseUp changes nothing.
+    ''' click on empty space leaves m_aContextNode at Nothing and MouseUp disables New and Delete.
     ''' </summary>
     Private Sub m_aTreeView_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles m_aTreeView.MouseDown
         m_aContextNode = m_aTreeView.GetNodeAt(e.Location)
@@ -253,6 +253,10 @@ fehler:
                 ' because it casts a non-initiation node's Tag to SepaPaymentInformation.
                 btnNeuTX.Enabled = False
             End If
+        Else
+            ' Nothing chosen (a click on empty space): nothing to add to or delete.
+            btnNeuTX.Enabled = False
+            btnDelTX.Enabled = False
         End If
     End Sub
     ' -------------------------------------------------------------------------
@@ -399,6 +403,8 @@ fehler:
             ' from TX node --> SepaContext gives you .PaymentInformations, and .Initiation (type PaymentInitiation)
             Dim SepaContextInit2 As SepaPaymentInitiation = CType(m_aContextNode.Parent.Tag, SepaPaymentInitiation)
             SepaContextInit2.PaymentInformations.Remove(CType(m_aContextNode.Tag, SepaPaymentInformation))
+            ' The initiation is selected, so its fields show the totals without the batch.
+            m_aTreeView.SelectedNode = m_aContextNode.Parent
             m_aContextNode.Remove()
         Else
             cntNode = m_aContextNode.Parent
@@ -467,9 +473,10 @@ fehler:
         groupWait.Visible = False
         Me.Cursor = Cursors.Default
         isOnDelete = False
-        ' The context is cleared and delete disabled, so another delete needs a new selection.
+        ' The context is cleared and New and Delete disabled, so both need a new selection.
         m_aContextNode = Nothing
         btnDelTX.Enabled = False
+        btnNeuTX.Enabled = False
     End Sub
 End Class
 End Namespace

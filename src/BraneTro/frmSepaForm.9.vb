@@ -261,6 +261,7 @@ Partial Public Class frmSepaForm
         Catch ex As Exception
             ' Fehler muss ausgewertet werden
             Dim ErrorCode As String = getErrorCode(ex.ToString)
+            MessageBox.Show("Fehler beim Erstellen der SEPA Datei" & vbCrLf & ErrorCode & vbCrLf & "Fehler : " & ex.Message, "SEPA Datei", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' Any failure returns False, so DruckReport stops before reading the file.
             Return False
         End Try

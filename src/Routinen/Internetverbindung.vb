@@ -18,9 +18,14 @@ Public Class Internetverbindung
     Public Function CheckOnLineStatus() As Boolean
         Dim result As Boolean
 
-        ' Without an available network no ping is sent and the result is False.
+        ' Without an available network no ping is sent and the result is False, as it is when
+        ' the host can't be resolved or the ping fails.
         If My.Computer.Network.IsAvailable Then
-            result = My.Computer.Network.Ping("www.vendor-home.example")
+            Try
+                result = My.Computer.Network.Ping("www.vendor-home.example")
+            Catch ex As Exception
+                result = False
+            End Try
         Else
             result = False
         End If

@@ -9,6 +9,8 @@ Public Module BearbeitenTests
         Pruefe(IstOrange(iban), "falsche Prüfsumme orange")
         iban.Text = "de12 2004 1155 0012 3456 78"
         Pruefe(Not IstOrange(iban), "gültige IBAN nicht orange")
+        Feld(l, "txtEndToEnd").Text = New String("E"c, 36)
+        Pruefe(IstOrange(Feld(l, "txtEndToEnd")), "zu lange Referenz orange")
         Dim f = Oeffne(Daten("pain001-sample.xml"))
         Waehle(f, 0, 1)
         Feld(f, "txtPflichtigerIbanU").Text = "DE00123"
@@ -81,6 +83,11 @@ Public Module BearbeitenTests
         MausAufKnoten(f, wurzel.Nodes(2), MouseButtons.Left)
         Feld(f, "btnDelTX").PerformClick()
         Gleich(2, wurzel.Nodes.Count, "Löschen eines Sammlers")
+        Gleich(CStr(wurzel.Nodes(0).Nodes.Count + wurzel.Nodes(1).Nodes.Count), Feld(f, "txtNumberofTransaktionsU").Text, "Anzahl ohne den Sammler")
+        Pruefe(Not Feld(f, "btnNeuTX").Enabled AndAlso Not Feld(f, "btnDelTX").Enabled, "nach dem Löschen nichts gewählt")
+        MausAufKnoten(f, wurzel.Nodes(1).Nodes(0), MouseButtons.Left)
+        MausAufKnoten(f, Nothing, MouseButtons.Left)
+        Pruefe(Not Feld(f, "btnNeuTX").Enabled AndAlso Not Feld(f, "btnDelTX").Enabled, "Klick ins Leere")
         ' The right-click menu of the tree: New under a batch, Delete of a transaction.
         Dim menue As ContextMenuStrip = f.GetType().GetField("m_aContextMenu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
         MausAufKnoten(f, wurzel.Nodes(0), MouseButtons.Right)

@@ -16,6 +16,9 @@ Public Module DialogTests
                                                 Feld(d, "txtKto").Text = "532013000"
                                                 OnKeyPress(Feld(d, "txtKto"), buchstabe)
                                                 iban = Feld(d, "txtIBAN").Text
+                                                Feld(d, "txtBLZ").Text = "3704004X"
+                                                Pruefe(Not Feld(d, "btnGetIban").Enabled, "ungültige Bankleitzahl nicht übernehmbar")
+                                                Feld(d, "txtBLZ").Text = "37040044"
                                                 Feld(d, "btnGetIban").PerformClick()
                                             End Sub)
         Antworte(DialogResult.Yes)
@@ -94,6 +97,18 @@ Public Module DialogTests
         DrueckeKnopf(feldDatum)
         Pruefe(Math.Abs((jetzt - Now).TotalMinutes) < 1, "Akt setzt die aktuelle Zeit")
         Gleich("01.02.2024 " & jetzt.ToLongTimeString, feldDatum.Text, "OK schreibt zurück")
+        Dim iso As String = f.GetIso8601Date(New Date(2024, 2, 1, 14, 5, 9, 250))
+        Gleich(New Date(2024, 2, 1, 14, 5, 9, 250), DateTimeOffset.ParseExact(iso, "yyyy-MM-ddTHH:mm:ss.fffzzz", Globalization.CultureInfo.InvariantCulture).DateTime, "ISO 8601 mit Zeitzone: " & iso)
+        Dim l = Oeffne(Daten("pain008-sample.xml"))
+        Waehle(l)
+        Feld(l, "txtCreationDate").Text = ""
+        Dim geoeffnet As Boolean
+        Bei(Of Global.BraneTro.frmCreateDate)(Sub(d)
+                                                  geoeffnet = True
+                                                  Feld(d, "btnAbbruch").PerformClick()
+                                              End Sub)
+        DrueckeKnopf(Feld(l, "txtCreationDate"))
+        Pruefe(geoeffnet, "Dialog auch ohne Datum im Feld")
         Waehle(f, 0, 0)
         DrueckeKnopf(Feld(f, "txtPflichtigerNameU"))
         Pruefe(Gemeldet("Hauptstraße 12"), "Adresszeilen")

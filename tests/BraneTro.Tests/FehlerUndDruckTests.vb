@@ -22,6 +22,8 @@ Public Module FehlerUndDruckTests
         Gleich("Zahlungsempfänger :Max Mustermann", Baum(f).SelectedNode.Text, "Sprung zur IBAN")
         WaehleFehler("1NGDDEFFXXX")
         Gleich("Zahlungsempfänger :Bürobedarf Schäfer KG", Baum(f).SelectedNode.Text, "Sprung zur BIC")
+        WaehleFehler("")
+        Gleich("Zahlungsempfänger :Van Dijk B.V.", Baum(f).SelectedNode.Text, "Sprung in den zweiten Sammler")
         ' "Fehlerübersicht" brings the open window to the front instead of a second one.
         KlickeItem(f, "Tools", "fehler")
         Gleich(1, Application.OpenForms.Cast(Of Form).Count(Function(x) x.Name = "frmFehler"), "ein Fehlerfenster")
@@ -37,6 +39,8 @@ Public Module FehlerUndDruckTests
         Dim f = Oeffne(pfad)
         WaehleFehler("DE47701500001234567891")
         Gleich("Zahlungsempfänger :Max Mustermann", Baum(f).SelectedNode.Text, "erster der beiden")
+        Feld(f, "btnSucheNaechstes").PerformClick()
+        Gleich("Zahlungsempfänger :Alpen Software GmbH", Baum(f).SelectedNode.Text, "nächster Treffer")
     End Sub
 
     Public Sub SaubereDateiUndKeineFehlerpruefung()
@@ -73,6 +77,11 @@ Public Module FehlerUndDruckTests
                 Pruefe(inhalt.Contains("LS-2024-04-0001") AndAlso inhalt.Contains("COBADEFFXXX") AndAlso inhalt.Contains("2024-04-15"), "Werte: " & String.Join("|", inhalt))
             End If
         Next
+        Dim u = Oeffne(Daten("pain001-sample.xml"))
+        Waehle(u, 0, 1)
+        Feld(u, "txtEndToEndU").Text = ""
+        KlickeItem(u, "druck", "Begleitzettel")
+        Pruefe(Gemeldet("Ende-zu-Ende-Referenz"), "Meldung statt Bericht: " & String.Join("|", Meldungen))
     End Sub
 
     Private Function Alle(ByVal c As Control) As List(Of Control)

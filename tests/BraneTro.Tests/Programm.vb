@@ -73,12 +73,15 @@ Public Module Programm
         Return n
     End Function
 
-    ''' <summary>A mouse button pressed and released over a node of the tree.</summary>
+    ''' <summary>A mouse button pressed and released over a node of the tree, or with Nothing over the empty space below them.</summary>
     Public Sub MausAufKnoten(ByVal f As Form, ByVal knoten As TreeNode, ByVal taste As MouseButtons)
         Dim tree As TreeView = Baum(f)
-        knoten.EnsureVisible()
-        Warte(30)
-        Dim p As New Point(knoten.Bounds.X + 5, knoten.Bounds.Y + knoten.Bounds.Height \ 2)
+        Dim p As New Point(5, tree.ClientSize.Height - 3)
+        If knoten IsNot Nothing Then
+            knoten.EnsureVisible()
+            Warte(30)
+            p = New Point(knoten.Bounds.X + 5, knoten.Bounds.Y + knoten.Bounds.Height \ 2)
+        End If
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         Dim args As New MouseEventArgs(taste, 1, p.X, p.Y, 0)
         GetType(Control).GetMethod("OnMouseDown", flags).Invoke(tree, {args})
