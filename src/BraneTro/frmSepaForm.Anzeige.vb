@@ -1,11 +1,9 @@
 Imports System.ComponentModel
 Imports Infragistics.Win.UltraWinEditors
 Imports Infragistics.Win.UltraWinExplorerBar
-Imports Infragistics.Win.UltraWinGrid
 Imports BraneTro.Routinen
 Imports Subsembly.Sepa
 Imports Infragistics.Win.UltraWinStatusBar
-Imports sev.Lock
 
 Namespace BraneTro
 Partial Public Class frmSepaForm

@@ -1,15 +1,8 @@
 Imports System.ComponentModel
 Imports Infragistics.Win.UltraWinEditors
-Imports sev.mergeUtils
-Imports sev.mergeFields
 Imports System.Xml
 Imports Subsembly.Sepa
-Imports sev.Util
-Imports sev.util.xml
-Imports sev.Lock
 Imports System.Data.SqlClient
-Imports sev.sql
-Imports sev.sql.clsSQL
 Imports Infragistics.Win.UltraWinExplorerBar
 
 

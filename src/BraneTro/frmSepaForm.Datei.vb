@@ -3,14 +3,11 @@ Imports System.Data.SqlClient
 Imports Microsoft.Win32
 Imports Subsembly
 Imports Subsembly.Sepa
-Imports sev.Lock
 Imports Infragistics
-Imports Infragistics.Shared
 Imports Infragistics.Win
 Imports Infragistics.Win.Misc
 Imports Infragistics.Win.UltraWinEditors
 Imports Infragistics.Win.UltraWinExplorerBar
-Imports Infragistics.Win.UltraWinGrid
 Imports Infragistics.Win.UltraWinStatusBar
 
 Namespace BraneTro

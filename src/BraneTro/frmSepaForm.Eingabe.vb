@@ -1,17 +1,12 @@
-Imports sev.INn
 
 Imports System.Text.RegularExpressions
-Imports Infragistics.Win.UltraWinTree
 Imports System.Net.Mail
-Imports clUtil70
-Imports Infragistics.Win.UltraWinGrid
 Imports System.Data.SqlClient
 Imports Infragistics.Win.UltraWinEditors
 
 Imports Subsembly.Sepa
 
 Imports Microsoft.Reporting.WinForms
-Imports clUserAuth70
 
 Namespace BraneTro
 Partial Public Class frmSepaForm

@@ -1,6 +1,5 @@
 Imports Infragistics
 Imports Infragistics.Win
-Imports Infragistics.Win.UltraWinGrid
 Imports Infragistics.Win.UltraWinEditors
 Imports Infragistics.Win.Misc
 Imports System.Xml.XPath

@@ -1,4 +1,3 @@
-Imports Infragistics.Win.UltraWinGrid
 Imports Subsembly.Sepa
 Imports System.Xml
 Imports System.IO
@@ -8,7 +7,6 @@ Imports Infragistics.Win
 Imports System.ComponentModel
 Imports Microsoft.Reporting.WinForms
 Imports Infragistics.Win.UltraWinExplorerBar
-Imports sev.Lock
 Imports BraneTro.Routinen
 
 Namespace BraneTro

@@ -1,7 +1,5 @@
 Imports System.Data.SqlClient
 
-Imports sev.Lock
-Imports sev.Util
 
 Imports Subsembly.Sepa
 

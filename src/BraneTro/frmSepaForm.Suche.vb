@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Imports Infragistics.Win
-Imports Infragistics.Win.UltraWinGrid
 Imports Infragistics.Win.UltraWinEditors
 Imports Infragistics.Win.UltraWinStatusBar
 Imports Microsoft.VisualBasic

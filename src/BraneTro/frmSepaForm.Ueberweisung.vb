@@ -3,10 +3,7 @@ Imports Infragistics.Win.Misc
 
 Imports Microsoft.Reporting.WinForms
 
-Imports sev.Lock64
-Imports sev.VSFramework3.Unlocker
 
-Imports BraneTro.BraneTro.CgHelp
 Imports Infragistics.Win
 
 Namespace BraneTro
