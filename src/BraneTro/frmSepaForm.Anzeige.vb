@@ -39,7 +39,7 @@ Partial Public Class frmSepaForm
         ' DirectCast throws InvalidCastException before either branch runs if the payment
         ' information is not a credit transfer. For a credit transfer, the debtor's data fills the
         ' fields named Creditor.
-        Dim SepaPaymentInformation As SepaCreditTransferPaymentInformation = _
+        Dim aCreditTransferInformation As SepaCreditTransferPaymentInformation = _
             DirectCast(aPaymentInformation, SepaCreditTransferPaymentInformation)
 
         If (bReg) Then
@@ -56,7 +56,7 @@ Partial Public Class frmSepaForm
                         Me.txtBatchbookingU.Text = "JA"
                 End Select
             End With
-            With SepaPaymentInformation
+            With aCreditTransferInformation
                 Me.txtCreditorNameU.Text = .Debtor.Name
                 Me.txtCreditorIBANU.Text = .DebtorAccountIBAN.IBAN
                 Me.txtCreditorBICU.Text = .DebtorAgentBIC.BIC
@@ -75,7 +75,7 @@ Partial Public Class frmSepaForm
                         Me.txtBatchbookingU.Text = "JA"
                 End Select
             End With
-            With SepaPaymentInformation
+            With aCreditTransferInformation
                 Me.txtCreditorNameU.Text = makeInputDisabled(.Debtor.Name, Me.txtCreditorNameU)
                 Me.txtCreditorIBANU.Text = .DebtorAccountIBAN.IBAN
                 Me.txtCreditorBICU.Text = .DebtorAgentBIC.BIC
@@ -251,7 +251,7 @@ Partial Public Class frmSepaForm
     End Function
 
     Private Sub FillLastschrift(aPaymentInformation As SepaPaymentInformation)
-        Dim SepaPaymentInformation As SepaDirectDebitPaymentInformation = DirectCast(aPaymentInformation, SepaDirectDebitPaymentInformation)
+        Dim aDirectDebitInformation As SepaDirectDebitPaymentInformation = DirectCast(aPaymentInformation, SepaDirectDebitPaymentInformation)
 
         If (bReg) Then
             With aPaymentInformation
@@ -265,7 +265,7 @@ Partial Public Class frmSepaForm
                         Me.txtBatchbooking.Text = "JA"
                 End Select
             End With
-            With SepaPaymentInformation
+            With aDirectDebitInformation
                 Me.txtCreditorName.Text = .Creditor.Name
                 Me.txtCreditorIBAN.Text = .CreditorAccountIBAN.IBAN
                 Me.txtCreditorBIC.Text = .CreditorAgentBIC.BIC
@@ -291,7 +291,7 @@ Partial Public Class frmSepaForm
 
                 ' The local instrument code picks the display text. Any code other than CORE, B2B
                 ' or COR1 leaves the field empty.
-                Select Case SepaPaymentInformation.LocalInstrumentCode
+                Select Case aDirectDebitInformation.LocalInstrumentCode
                     Case "CORE"
                         Me.txtSepaArt.Text = core
                     Case "B2B"
@@ -315,7 +315,7 @@ Partial Public Class frmSepaForm
                         Me.txtBatchbooking.Text = "JA"
                 End Select
             End With
-            With SepaPaymentInformation
+            With aDirectDebitInformation
                 Me.txtCreditorName.Text = makeInputDisabled(.Creditor.Name, Me.txtCreditorName)
                 Me.txtCreditorIBAN.Text = .CreditorAccountIBAN.IBAN
                 Me.txtCreditorBIC.Text = .CreditorAgentBIC.BIC
@@ -326,7 +326,7 @@ Partial Public Class frmSepaForm
                 Me.txtSequenz.Text = .SequenceType
                 Me.txtGlaeubigerID.Text = makeInputDisabled(.CreditorSchemeIdentification, Me.txtGlaeubigerID)
 
-                Select Case SepaPaymentInformation.LocalInstrumentCode
+                Select Case aDirectDebitInformation.LocalInstrumentCode
                     Case "CORE"
                         Me.txtSepaArt.Text = core
                     Case "B2B"

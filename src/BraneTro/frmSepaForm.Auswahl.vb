@@ -32,11 +32,11 @@ Partial Public Class frmSepaForm
 						Dim x As UltraTextEditor = ocontrol
 						Debug.Print(x.Name)
 						Debug.Print(x.Appearance.BackColor.Name)
-						Debug.Print(x.BackColor.Name.ToString)
+						Debug.Print(x.BackColor.Name)
 						Debug.Print("Tag :" & x.Tag)
 						' Text editors are compared by color name, the other editors by color
 						' value.
-						If x.Appearance.BackColor.Name.ToString = Color.Orange.Name Then
+						If x.Appearance.BackColor.Name = Color.Orange.Name Then
 							bRetVal = True
 							Exit For
 						End If
@@ -67,15 +67,11 @@ Partial Public Class frmSepaForm
 	Private Sub m_aTreeView_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles m_aTreeView.AfterSelect
 		' Selection changes are ignored while a delete is running.
 		If isOnDelete Then Exit Sub
-		Dim n As TreeNode = m_aTreeView.SelectedNode
 		Dim m_tPaymentInit As SepaPaymentInitiation = Nothing
 		Dim m_tPaymentInfo As SepaPaymentInformation = Nothing
 		Dim m_tTransactionInfo As SepaTransactionInformation = Nothing
-		Dim m_uPaymentInit As SepaPaymentInitiation = Nothing
-		Dim m_uPaymentInfo As SepaPaymentInformation = Nothing
-		Dim m_uTransactionInfo As SepaTransactionInformation = Nothing
 
-		Dim oNode As TreeNode = n
+		Dim oNode As TreeNode = m_aTreeView.SelectedNode
 		' The counter is reset on every selection.
 		errorCounter = 0
 
@@ -109,7 +105,7 @@ Partial Public Class frmSepaForm
 		If m_tPaymentInit IsNot Nothing Then
 			' Direct debit and credit transfer are told apart only by this exact root text; any
 			' other text is treated as a credit transfer.
-			If oNode.Text.ToString = "SEPA Lastschrift" Then
+			If oNode.Text = "SEPA Lastschrift" Then
 				isLastschrift = True
 				m_aPaymentInitiation = m_tPaymentInit
 				m_aPaymentInformation = m_tPaymentInfo
@@ -121,10 +117,6 @@ Partial Public Class frmSepaForm
 				groupUb.Visible = False
 				If m_tTransactionInfo IsNot Nothing Then
 					FillLastschrift(m_tTransactionInfo)
-					If txtGlaeubigerID.Text.Length = 0 Then
-
-					End If
-
 				End If
 				' The fill order runs from transaction to payment block to message.
 				If m_tPaymentInfo IsNot Nothing Then FillLastschrift(m_tPaymentInfo)

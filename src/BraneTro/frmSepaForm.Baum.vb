@@ -212,7 +212,7 @@ Namespace BraneTro
 			Debug.Assert(Not (aSepaPaymentInitiation Is Nothing))
 			' Only type 1 (credit transfer) and type 8 (direct debit) have a label. Any other type
 			' throws NotImplementedException after Debug.Fail in debug builds.
-			Select Case CInt(CType(aSepaPaymentInitiation, SepaMessage).MessageType)
+			Select Case CInt(aSepaPaymentInitiation.MessageType)
 				Case 1
 					Return "SEPA Überweisung"
 				Case 8
@@ -226,7 +226,7 @@ Namespace BraneTro
 
 		Private Function MakeNodeName54(ByVal aSepaPaymentInitiation As SepaBankToCustomerDebitCreditNotification) As String
 			Debug.Assert(Not (aSepaPaymentInitiation Is Nothing))
-			Select Case CInt(CType(aSepaPaymentInitiation, SepaMessage).MessageType)
+			Select Case CInt(aSepaPaymentInitiation.MessageType)
 				Case 1
 					Return "SEPA Überweisung"
 				Case 8

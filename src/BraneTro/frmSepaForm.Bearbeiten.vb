@@ -181,7 +181,7 @@ Partial Class frmSepaForm
             Next
             On Error GoTo fehler
             AnzahlItems = 1
-            exBar.Groups(1).Items.Clear()
+            exBar.Groups("recent").Items.Clear()
             For i = 1 To 5
                 If Len(recent(i)) > 0 Then
                     Dim newitem As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem = New Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem
@@ -231,7 +231,7 @@ fehler:
         ' below rely on that shape.
         If m_aContextNode IsNot Nothing Then
             ' datei geoeffnet, etwas ausgewaehlt --> Neuer SEPA entry enabled?
-            btnNeuTX.Enabled = Not TypeOf m_aContextMenu.Tag Is SepaTransactionInformation
+            btnNeuTX.Enabled = Not TypeOf m_aContextNode.Tag Is SepaTransactionInformation
 
             ' enable Deletion of all Entries:
             If TypeOf m_aContextNode.Tag Is SepaPaymentInitiation Then
@@ -396,19 +396,19 @@ fehler:
         Debug.Assert(m_aContextNode IsNot Nothing)
         Debug.Assert(m_aSepaDoc IsNot Nothing)
         Dim cntNode As TreeNode
-        Dim SepaContextInit As SepaPaymentInformation
+        Dim paymentInfos As SepaPaymentInformation
 
         ' A payment information branch is removed from its initiation without asking.
         If TypeOf m_aContextNode.Tag Is SepaPaymentInformation Then
             ' from TX node --> SepaContext gives you .PaymentInformations, and .Initiation (type PaymentInitiation)
-            Dim SepaContextInit2 As SepaPaymentInitiation = CType(m_aContextNode.Parent.Tag, SepaPaymentInitiation)
-            SepaContextInit2.PaymentInformations.Remove(CType(m_aContextNode.Tag, SepaPaymentInformation))
+            Dim SepaContext As SepaPaymentInitiation = CType(m_aContextNode.Parent.Tag, SepaPaymentInitiation)
+            SepaContext.PaymentInformations.Remove(CType(m_aContextNode.Tag, SepaPaymentInformation))
             ' The initiation is selected, so its fields show the totals without the batch.
             m_aTreeView.SelectedNode = m_aContextNode.Parent
             m_aContextNode.Remove()
         Else
             cntNode = m_aContextNode.Parent
-            SepaContextInit = CType(cntNode.Tag, SepaPaymentInformation)
+            paymentInfos = CType(cntNode.Tag, SepaPaymentInformation)
             If MessageBox.Show("Sollen die markierten Einträge gelöscht werden ?", "Löschen", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                 Me.Cursor = Cursors.Default
                 Exit Sub
@@ -417,8 +417,7 @@ fehler:
             If isMultiDelete Then
                 Dim j As Integer
                 Dim goAgain As Boolean
-                Dim cntImportSuchLW As TreeNode = m_aContextNode.Parent
-                Dim anzahlNodes As Integer = cntImportSuchLW.Nodes.Count
+                Dim anzahlNodes As Integer = cntNode.Nodes.Count
                 Dim loopStart As Integer = 0
 
                 j = 0
@@ -446,10 +445,10 @@ fehler:
                         bar.Value = j + 1
                         Application.DoEvents()
                         Try
-                            m_aContextNode = cntImportSuchLW.Nodes(j)
-                            If cntImportSuchLW.Nodes(j).Checked Then
-                                m_aContextNode = cntImportSuchLW.Nodes(j)
-                                SepaContextInit.TransactionInformations.Remove(CType(m_aContextNode.Tag, SepaTransactionInformation))
+                            m_aContextNode = cntNode.Nodes(j)
+                            If cntNode.Nodes(j).Checked Then
+                                m_aContextNode = cntNode.Nodes(j)
+                                paymentInfos.TransactionInformations.Remove(CType(m_aContextNode.Tag, SepaTransactionInformation))
                                 m_aContextNode.Remove()
                                 goAgain = True
                                 anzahlNodes -= 1
@@ -460,7 +459,7 @@ fehler:
                     Next
                 Loop While goAgain
             Else
-                SepaContextInit.TransactionInformations.Remove(CType(m_aContextNode.Tag, SepaTransactionInformation))
+                paymentInfos.TransactionInformations.Remove(CType(m_aContextNode.Tag, SepaTransactionInformation))
                 m_aContextNode.Remove()
             End If
             m_aTreeView.EndUpdate()

@@ -161,7 +161,7 @@ Partial Public Class frmSepaForm
             End If
 
         End If
-        Dim mIndex As Integer = GetSetting("BraneTro", "Konfiguration", "Filterindex_Save", CStr(1))
+        Dim mIndex As Integer = GetSetting("BraneTro", "Konfiguration", "Filterindex_Save", "1")
         SaveFileDialog.FilterIndex = mIndex
         Dim aR As DialogResult = SaveFileDialog.ShowDialog(Me)
 
@@ -190,7 +190,7 @@ Partial Public Class frmSepaForm
 
         Catch ex As Exception
             Dim fehler As String = getErrorCode(ex.ToString)
-            MessageBox.Show("Fehler beim Erstellen der SEPA Datei " & SaveFileDialog.FileName & vbCrLf & fehler.ToString & vbCrLf & "Fehler : " & ex.Message, "SEPA Datei", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Fehler beim Erstellen der SEPA Datei " & SaveFileDialog.FileName & vbCrLf & fehler & vbCrLf & "Fehler : " & ex.Message, "SEPA Datei", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -202,7 +202,6 @@ Partial Public Class frmSepaForm
 
         ' x is the whole exception text including the stack trace, so the checks below also hit
         ' method names such as ReadAgtBIC that appear only in the trace.
-        Dim fehlerstring As String = x.ToString
         Dim iFehler As Integer
 
         If InStr(x, "Mixed Btch", CompareMethod.Text) > 0 Then
@@ -272,8 +271,8 @@ Partial Public Class frmSepaForm
                     Dim smallXML As String
                     Dim bigXML As String
                     prnXML.Load(tmp)
-                    smallXML = prnXML.OuterXml.ToString
-                    bigXML = dummyXML.OuterXml.ToString
+                    smallXML = prnXML.OuterXml
+                    bigXML = dummyXML.OuterXml
                     ' Both strings are compared only from "<GrpHdr>" onward, so anything before
                     ' the group header is ignored.
                     Dim idx As Integer = InStr(smallXML, "<GrpHdr>")
@@ -482,7 +481,7 @@ Partial Public Class frmSepaForm
     Private Sub OpenFile()
 
         isOpenDatei = True
-        Dim mIndex As Integer = GetSetting("BraneTro", "Konfiguration", "Filterindex_Open", CStr(1))
+        Dim mIndex As Integer = GetSetting("BraneTro", "Konfiguration", "Filterindex_Open", "1")
         OpenFileDialog.FilterIndex = mIndex
 
         If xmlGeandert() Then
@@ -553,7 +552,6 @@ Partial Public Class frmSepaForm
 
 
         Me.Cursor = Cursors.Default
-        Me.Cursor = Cursors.Default
         groupWait.Visible = False
 
 
@@ -572,8 +570,7 @@ Partial Public Class frmSepaForm
             Me.Cursor = Cursors.WaitCursor
             tvDummy.Nodes.Clear()
             tvDummy.Nodes.Add(New TreeNode(mXML.DocumentElement.Name))
-            Dim tNode As New TreeNode
-            tNode = tvDummy.Nodes(0)
+            Dim tNode As TreeNode = tvDummy.Nodes(0)
 
 
             AddNode(mXML.DocumentElement, tNode)

@@ -39,17 +39,17 @@ Partial Public Class frmSepaForm
     End Sub
 
     Private Sub exBar_ItemClick(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinExplorerBar.ItemEventArgs) Handles exBar.ItemClick
-        Dim bar As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar = DirectCast(sender, Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar)
+        Dim explorerBar As Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar = DirectCast(sender, Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar)
         Dim aFile As String = String.Empty
         ' Without an active item the click is ignored.
-        If bar.ActiveItem Is Nothing Then Exit Sub
-        Dim s As String = bar.ActiveItem.Key.ToLower
+        If explorerBar.ActiveItem Is Nothing Then Exit Sub
+        Dim s As String = explorerBar.ActiveItem.Key.ToLower
 
         Select Case s
             ' The recent items m1 to m5 carry the file path in Tag; they match the registry
             ' entries 1 to 5 under BraneTro\Recent.
             Case "m1", "m2", "m3", "m4", "m5"
-                aFile = CStr(bar.ActiveItem.Tag)
+                aFile = CStr(explorerBar.ActiveItem.Tag)
                 openRecentFile(aFile)
             Case "openxml"
                 OpenFile()

@@ -182,7 +182,7 @@ Partial Public Class frmSepaForm
     ''' "(". Example: "CORE (Basis)" gives "CORE". Text without "(" makes InStr return 0, so
     ''' Substring throws and the box is marked red.
     ''' </summary>
-    Private Function _CheckFillPaymentInformationLocalInstrument()
+    Private Function _CheckFillPaymentInformationLocalInstrument() As Boolean
         If Not (m_aPaymentInformation Is Nothing) Then
             Try
                 Dim aTmp As String = String.Empty
@@ -688,7 +688,7 @@ Partial Public Class frmSepaForm
     Private Function _CheckFillTransactionInformationMandateDateOfSignature() As Boolean
         If Not (m_aTransactionInformation Is Nothing) Then
             Try
-                Dim aTmp As New DateTime
+                Dim aTmp As DateTime
                 ' Compares against the control's own MinDate, so changing MinDate changes which
                 ' value means "unset".
                 If txtMandatDatum.Value = txtMandatDatum.MinDate Then

@@ -22,7 +22,7 @@ Partial Public Class frmSepaForm
         Try
             Dim suchtest As String = String.Empty
 
-            Select Case feld.ToString.ToLower
+            Select Case feld.ToLower
                 ' An empty value searches for an empty element, such as <IBAN></IBAN>.
                 Case "invalidiban"
                     If wert.Length > 0 Then
@@ -70,7 +70,7 @@ Partial Public Class frmSepaForm
             ' a node position under the tree's first group.
             Dim newLine() As String = Regex.Split(xmlDaten, suchTag)
             Dim suchZaehler As Integer = 0
-            Dim zaehler_2 As Integer = 0
+            Dim trefferZaehler As Integer = 0
             iZaehler = newLine.Count - 1
 
 
@@ -87,27 +87,27 @@ Partial Public Class frmSepaForm
 
                     ' Each hit's record index (segment index less one) is stored so that the
                     ' next-hit button can step through all of them.
-                    ReDim Preserve aktSuchDatensatz(zaehler_2)
-                    aktSuchDatensatz(zaehler_2) = suchZeile - 1
-                    zaehler_2 += 1
+                    ReDim Preserve aktSuchDatensatz(trefferZaehler)
+                    aktSuchDatensatz(trefferZaehler) = suchZeile - 1
+                    trefferZaehler += 1
 
                 End If
             Next
             ' Segment 0 is the text before the first record, so a hit's segment index is shifted
             ' down by one to match the zero-based node index, for one hit as for several.
-            If zaehler_2 = 1 Then
+            If trefferZaehler = 1 Then
                 suchZeile -= 1
             End If
-            btnSucheNaechstes.Enabled = If(zaehler_2 > 1, True, False)
-            anzahlSuchTreffer = zaehler_2
-            lblTreffer.Text = CStr(zaehler_2) & " Treffer"
+            btnSucheNaechstes.Enabled = trefferZaehler > 1
+            anzahlSuchTreffer = trefferZaehler
+            lblTreffer.Text = CStr(trefferZaehler) & " Treffer"
 
             If isInString Then
 
                 m_aTreeView.ExpandAll()
 
                 ' Several hits jump to the first one; "next" then walks aktSuchDatensatz.
-                If zaehler_2 >= 2 Then suchZeile = suchZaehler - 1
+                If trefferZaehler >= 2 Then suchZeile = suchZaehler - 1
 
                 ' The first hit is selected by the next-hit step, which finds its payment
                 ' among all payments of the root node.
@@ -149,7 +149,7 @@ Partial Public Class frmSepaForm
 
             Dim newLine() As String = Regex.Split(xmlDaten, suchTag)
             Dim suchZaehler As Integer = 0
-            Dim zaehler_2 As Integer = 0
+            Dim trefferZaehler As Integer = 0
             iZaehler = newLine.Count - 1
 
 
@@ -164,15 +164,15 @@ Partial Public Class frmSepaForm
                     ' record i - 1 in the tree.
                     suchZeile = i - 1
                     If suchzeile_1 = -1 Then suchzeile_1 = suchZeile
-                    ReDim Preserve aktSuchDatensatz(zaehler_2)
-                    aktSuchDatensatz(zaehler_2) = suchZeile
-                    zaehler_2 += 1
+                    ReDim Preserve aktSuchDatensatz(trefferZaehler)
+                    aktSuchDatensatz(trefferZaehler) = suchZeile
+                    trefferZaehler += 1
 
                 End If
             Next
-            btnSucheNaechstes.Enabled = If(zaehler_2 > 1, True, False)
-            anzahlSuchTreffer = zaehler_2
-            lblTreffer.Text = CStr(zaehler_2) & " Treffer"
+            btnSucheNaechstes.Enabled = trefferZaehler > 1
+            anzahlSuchTreffer = trefferZaehler
+            lblTreffer.Text = CStr(trefferZaehler) & " Treffer"
 
             Dim iAnzahlTree As Integer = 0
             Dim iAnzahlAdr As Integer = 0
