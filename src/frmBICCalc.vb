@@ -2,7 +2,7 @@ Public Class frmBICCalc
     Private mBankDateninstalled As Boolean
     Private isCancel As Boolean
     Private mBIC As String
-    Private mPos() As String
+    Private mBics() As String
 
 
     Public Property BIC() As String
@@ -62,24 +62,24 @@ Public Class frmBICCalc
             ' appended only when missing.
             If Not (mBankenFile.EndsWith("\")) Then mBankenFile = mBankenFile & "\"
             mBankenFile = mBankenFile & "sepadata.dat"
-            Dim keys(4) As String
+            Dim felder() As String
             Dim mCount As Integer
-            Dim mBuchungsZeilen As String
+            Dim zeile As String
             If IO.File.Exists(mBankenFile) Then
                 ' The data file is decoded as UTF-7, so it must be written in that encoding.
                 Dim mLines() As String = IO.File.ReadAllLines(mBankenFile, System.Text.Encoding.UTF7)
-                For Each mBuchungsZeilen In mLines
-                    keys = Split(mBuchungsZeilen, vbTab)
+                For Each zeile In mLines
+                    felder = Split(zeile, vbTab)
                     Application.DoEvents()
-                    ' Every line needs at least five tab-separated fields or keys(4) throws. Lines
+                    ' Every line needs at least five tab-separated fields or felder(4) throws. Lines
                     ' with an empty fifth field add no item.
-                    If keys(4).Length > 0 Then
-                        ReDim Preserve mPos(mCount)
-                        ' mPos gets one entry per added item, in file order.
-                        mPos(mCount) = keys(4)
+                    If felder(4).Length > 0 Then
+                        ReDim Preserve mBics(mCount)
+                        ' mBics gets one entry per added item, in file order.
+                        mBics(mCount) = felder(4)
                         mCount += 1
                         With txtBLZ
-                            .Items.Add(keys(0) & " " & keys(1) & "(" & keys(3) & ")")
+                            .Items.Add(felder(0) & " " & felder(1) & "(" & felder(3) & ")")
 
                         End With
                     End If
@@ -98,7 +98,7 @@ Public Class frmBICCalc
     Private Sub txtBLZ_ValueChanged(sender As Object, e As EventArgs) Handles txtBLZ.ValueChanged
         Debug.Print(txtBLZ.SelectedIndex)
         If txtBLZ.SelectedIndex >= 0 Then
-            txtIBAN.Text = mPos(txtBLZ.SelectedIndex)
+            txtIBAN.Text = mBics(txtBLZ.SelectedIndex)
         Else
             txtIBAN.Clear()
         End If

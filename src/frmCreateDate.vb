@@ -1,11 +1,11 @@
 Public Class frmCreateDate
-    Private mVar As Routinen.Erstellungsdatum.Angaben
+    Private mZeitangaben As Routinen.Erstellungsdatum.Angaben
     Public Property Zeitangaben() As Routinen.Erstellungsdatum.Angaben
         Get
-            Return mVar
+            Return mZeitangaben
         End Get
         Set(ByVal value As Routinen.Erstellungsdatum.Angaben)
-            mVar = value
+            mZeitangaben = value
         End Set
     End Property
 
@@ -15,16 +15,16 @@ Public Class frmCreateDate
         InitializeComponent()
 
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
-        mVar = Zeitangaben
-        txtDatum.Text = mVar.Datum
-        txtZeit.Text = mVar.Zeit.ToLongTimeString
+        mZeitangaben = Zeitangaben
+        txtDatum.Text = mZeitangaben.Datum
+        txtZeit.Text = mZeitangaben.Zeit.ToLongTimeString
         Me.ShowDialog()
 
     End Sub
 
 
     Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs) Handles btnOK.Click
-        With mVar
+        With mZeitangaben
             .Abbruch = False
             .Datum = CDate(txtDatum.Value)
             .Zeit = CDate(txtZeit.Value)
@@ -33,13 +33,13 @@ Public Class frmCreateDate
     End Sub
 
     Private Sub frmCreateDate_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        With mVar
+        With mZeitangaben
             .Abbruch = True
         End With
     End Sub
 
     Private Sub btnAbbruch_Click(sender As System.Object, e As System.EventArgs) Handles btnAbbruch.Click
-        mVar.Abbruch = True
+        mZeitangaben.Abbruch = True
         Me.Close()
     End Sub
 

@@ -11,7 +11,7 @@ Public Class frmDLAnzeige
             mDateiname = value
         End Set
     End Property
-    Private newName As String
+    Private mTempDateiname As String
     Private mAnzeigename As String
     Private mSuccess As Boolean
     Public Property Success() As Boolean
@@ -45,10 +45,10 @@ Public Class frmDLAnzeige
         ' Abbrechen has closed the form already; the file in the program folder stays as it was.
         If e.Cancelled Then Exit Sub
         ' A failed transfer leaves the file in the program folder as it was.
-        If e.Error Is Nothing AndAlso IO.File.Exists(Application.StartupPath & "\" & newName) = True Then
-            If FileLen(Application.StartupPath & "\" & newName) = 0 Then
+        If e.Error Is Nothing AndAlso IO.File.Exists(Application.StartupPath & "\" & mTempDateiname) = True Then
+            If FileLen(Application.StartupPath & "\" & mTempDateiname) = 0 Then
                 MessageBox.Show("Datei im Moment nicht auf dem Server verfügbar !", "Datei Download", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                IO.File.Delete(Application.StartupPath & "\" & newName)
+                IO.File.Delete(Application.StartupPath & "\" & mTempDateiname)
                 mSuccess = False
                 myDownload = Nothing
                 Me.Close()
@@ -56,9 +56,9 @@ Public Class frmDLAnzeige
             End If
             If IO.File.Exists(Application.StartupPath & "\" & mDateiname) = True Then
                 IO.File.Delete(Application.StartupPath & "\" & mDateiname)
-                Rename(Application.StartupPath & "\" & newName, Application.StartupPath & "\" & mDateiname)
+                Rename(Application.StartupPath & "\" & mTempDateiname, Application.StartupPath & "\" & mDateiname)
             Else
-                Rename(Application.StartupPath & "\" & newName, Application.StartupPath & "\" & mDateiname)
+                Rename(Application.StartupPath & "\" & mTempDateiname, Application.StartupPath & "\" & mDateiname)
             End If
 
         End If
@@ -101,7 +101,7 @@ Public Class frmDLAnzeige
             myDownload = New WebClient
 
             Dim Pfad As String = Application.StartupPath & "\_" & mDateiname
-            newName = "\_" & mDateiname
+            mTempDateiname = "\_" & mDateiname
             Dim DateiUrl As String
             DateiUrl = "https://www.download-server.example/downloads/sepa/" & mDateiname
             Dim aUrl As New Uri(DateiUrl)

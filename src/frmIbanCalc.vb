@@ -10,7 +10,7 @@ Public Class frmIbanCalc
   Private blzLength As Integer
   Private ktoLength As Integer
   Private mBankDateninstalled As Boolean
-  Private mPos() As String
+  Private mBics() As String
 
   Public Property BankDatenInstalliert() As Boolean
     Get
@@ -68,22 +68,21 @@ Public Class frmIbanCalc
       uPath &= "\"
     End If
     Dim uDataFile As String = uPath & "sepadata.dat"
-    Dim Res() As String
-    ReDim Res(4)
+    Dim felder() As String
     Dim i As Integer = 0
     If File.Exists(uDataFile) Then
       Dim fa() As String = File.ReadAllLines(uDataFile, Encoding.UTF7)
       For Each z As String In fa
-        ' Each line needs at least five tab-separated fields; Res(4) holds the BIC, and Res(0),
-        ' Res(1) and Res(3) form the list text.
-        Res = Split(z, vbTab)
+        ' Each line needs at least five tab-separated fields; felder(4) holds the BIC, and felder(0),
+        ' felder(1) and felder(3) form the list text.
+        felder = Split(z, vbTab)
         Application.DoEvents()
-        If Res(4).Length > 0 Then
-          ' mPos grows by one entry per added item, in the order the items are added.
-          ReDim Preserve mPos(i)
-          mPos(i) = Res(4)
+        If felder(4).Length > 0 Then
+          ' mBics grows by one entry per added item, in the order the items are added.
+          ReDim Preserve mBics(i)
+          mBics(i) = felder(4)
           i = i + 1
-          txtBLZ.Items.Add(Res(0) & " " & Res(1) & "(" & Res(3) & ")")
+          txtBLZ.Items.Add(felder(0) & " " & felder(1) & "(" & felder(3) & ")")
         End If
       Next
       If i > 0 Then
@@ -96,9 +95,7 @@ Public Class frmIbanCalc
   End Sub
 
   Private Sub frmIbanCalc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-    Dim land As String
-    land = GetSetting("BraneTro", "Konfiguration", "CountryCode", "DE - Deutschland")
-    txtCountryCode.Text = land
+    txtCountryCode.Text = GetSetting("BraneTro", "Konfiguration", "CountryCode", "DE - Deutschland")
   End Sub
 
   Private Sub ReadCodes()
@@ -192,7 +189,7 @@ Public Class frmIbanCalc
   Private Sub txtBLZ_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBLZ.ValueChanged
     ShowIban()
     If txtBLZ.SelectedIndex >= 0 Then
-      txtBIC.Text = mPos(txtBLZ.SelectedIndex)
+      txtBIC.Text = mBics(txtBLZ.SelectedIndex)
       mBIC = txtBIC.Text
     Else
       txtBIC.Clear()

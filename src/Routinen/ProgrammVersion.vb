@@ -33,11 +33,10 @@ Public Class ProgrammVersion
     Private mVersion As String
 
     Private Function getVersion() As String
-        Dim main As String = My.Application.Info.Version.Major
+        Dim major As String = My.Application.Info.Version.Major
         Dim minor As String = My.Application.Info.Version.Minor
         Dim build As String = My.Application.Info.Version.Build
-        Dim rev As String = main & "." & minor & "." & build
-        Return rev
+        Return major & "." & minor & "." & build
     End Function
 End Class
 

@@ -1,4 +1,4 @@
-''' <summary>Editing fields, Neu / Löschen, XML view, auf / zu, search and Konfiguration (J5, J7 to J10, J12).</summary>
+''' <summary>Editing fields, Neu / Löschen, XML view, auf / zu, search and Konfiguration.</summary>
 Public Module BearbeitenTests
 
     Public Sub UngueltigeEingabenWerdenOrange()
@@ -162,11 +162,11 @@ Public Module BearbeitenTests
         Pruefe(Gemeldet("Suchbegriff < gibtesnicht >nicht gefunden !"), "keine Treffer")
     End Sub
 
-    Private Function Markierte(ByVal c As Control) As List(Of Control)
+    Private Function OptionaleLabels(ByVal c As Control) As List(Of Control)
         Dim liste As New List(Of Control)
         For Each k As Control In c.Controls
             If TypeOf k Is Global.Infragistics.Win.Misc.UltraLabel AndAlso CStr(k.Tag) = "optional" Then liste.Add(k)
-            liste.AddRange(Markierte(k))
+            liste.AddRange(OptionaleLabels(k))
         Next
         Return liste
     End Function
@@ -175,8 +175,8 @@ Public Module BearbeitenTests
         Dim f = Oeffne(Daten("pain001-sample.xml"))
         Feld(f, "exBar").Groups("konfiguration").Expanded = True
         Feld(f, "chkXMLTag").Checked = True
-        Dim markiert = Markierte(Feld(f, "groupUb")).Where(Function(c) c.Parent.Visible).ToList()
-        Pruefe(markiert.Count > 0 AndAlso markiert.All(Function(c) c.Visible), "optionale Tags sichtbar")
+        Dim optionale = OptionaleLabels(Feld(f, "groupUb")).Where(Function(c) c.Parent.Visible).ToList()
+        Pruefe(optionale.Count > 0 AndAlso optionale.All(Function(c) c.Visible), "optionale Tags sichtbar")
         Feld(f, "chkMultiDelete").Checked = True
         Feld(f, "chkNoProxy").Checked = True
         Feld(f, "chkNoError").Checked = True

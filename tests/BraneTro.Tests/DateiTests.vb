@@ -1,4 +1,4 @@
-''' <summary>Datei / Öffnen and Sichern, the node fields, the recent list and Beenden (J3, J4, J6, J11, J21).</summary>
+''' <summary>Datei / Öffnen and Sichern, the node fields, the recent list and Beenden.</summary>
 Public Module DateiTests
 
     Public Sub OeffnenUeberweisungZeigtBaumUndStatus()

@@ -1,4 +1,4 @@
-''' <summary>The dialogs of the main window: IBAN / BIC, bank list, creation date, address lines, help, registration, about (J15 to J20).</summary>
+''' <summary>The dialogs of the main window: IBAN / BIC, bank list, creation date, address lines, help, registration, about.</summary>
 Public Module DialogTests
 
     Private Sub OnKeyPress(ByVal c As Control, ByVal e As KeyPressEventArgs)

@@ -1,4 +1,4 @@
-''' <summary>The error overview and the Begleitzettel (J13, J14).</summary>
+''' <summary>The error overview and the Begleitzettel.</summary>
 Public Module FehlerUndDruckTests
 
     Private Function FehlerFenster() As Form

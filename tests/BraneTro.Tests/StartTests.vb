@@ -1,4 +1,4 @@
-''' <summary>The start with the licence stand-in's trial (J1, J2), each start in its own process and profile.</summary>
+''' <summary>The start with the licence stand-in's trial, each start in its own process and profile.</summary>
 Public Module StartTests
 
     Private Function NeuesProfil() As String
