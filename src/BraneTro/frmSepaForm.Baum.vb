@@ -224,9 +224,9 @@ Namespace BraneTro
 			End Select
 		End Function
 
-		Private Function MakeNodeName54(ByVal aSepaPaymentInitiation As SepaBankToCustomerDebitCreditNotification) As String
-			Debug.Assert(Not (aSepaPaymentInitiation Is Nothing))
-			Select Case CInt(aSepaPaymentInitiation.MessageType)
+		Private Function MakeNodeName54(ByVal aNotification As SepaBankToCustomerDebitCreditNotification) As String
+			Debug.Assert(Not (aNotification Is Nothing))
+			Select Case CInt(aNotification.MessageType)
 				Case 1
 					Return "SEPA Überweisung"
 				Case 8
